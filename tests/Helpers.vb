@@ -91,3 +91,54 @@ Public Module Helpers
         Return c
     End Function
 End Module
+
+''' <summary>
+''' Data the tests store through the program's own GetData calls.
+''' </summary>
+Public Module Store
+    ''' <summary>
+    ''' An OleDb parameter collection of the program's, its values in order (the OleDb names are
+    ''' the program's own and System.Data's both, so they are reached late-bound).
+    ''' </summary>
+    Public Function Params(ByVal ParamArray values() As Object) As Object
+        Dim cmd As Object = Activator.CreateInstance(GetType(GetData).Assembly.GetType("System.Data.OleDb.OleDbCommand"))
+        For i As Integer = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("p" & i, values(i))
+        Next
+        Return cmd.Parameters
+    End Function
+
+    ''' <summary>
+    ''' Runs a GetData call; a message box, which GetData shows for any error, fails the test.
+    ''' </summary>
+    Public Function Quiet(Of T)(ByVal f As Func(Of T)) As T
+        Dim result As T
+        Assert.Empty(Answer(Sub() result = f()))
+        Return result
+    End Function
+
+    Public Sub NewUser(ByVal uid As String, ByVal name As String, Optional ByVal lang As Integer = 1, Optional ByVal bgUnit As Integer = 1, Optional ByVal bpUnit As Integer = 1)
+        Dim gd As New GetData
+        Assert.Equal(1, Quiet(Function() gd.AddUser(Params(uid, name, #1/2/1980#, 0, 170, 0, 0, 70, 140, 7.8, 80, 4.4,
+            "06:00", "08:00", "10:00", "12:00", "14:00", "18:00", "20:00", 120, 90, 80, 60))))
+        Assert.Equal(1, Quiet(Function() gd.AddUserSystemSet(Params(uid, lang, bgUnit, 2, 3, bpUnit, 1, 1))))
+    End Sub
+
+    ''' <summary>
+    ''' A glucose reading in mg/dL at the hour of the day given.
+    ''' </summary>
+    Public Sub AddBG(ByVal uid As String, ByVal day As Date, ByVal hour As Integer, ByVal slot As Integer, ByVal value As Single, Optional ByVal note As String = "")
+        Assert.Equal(1, Quiet(Function() New GetData(uid).AddGBData(uid, Params(day, ReadingTime(day.AddHours(hour)), slot, value, note))))
+    End Sub
+
+    ''' <summary>
+    ''' A blood pressure reading in mmHg at the hour of the day given.
+    ''' </summary>
+    Public Sub AddBP(ByVal uid As String, ByVal day As Date, ByVal hour As Integer, ByVal sys As Single, ByVal dia As Single, ByVal pulse As Single, Optional ByVal note As String = "")
+        Assert.Equal(1, Quiet(Function() New GetData(uid).AddBPData(Params(uid, day, ReadingTime(day.AddHours(hour)), 2, sys, dia, pulse, note))))
+    End Sub
+
+    Public Function Column(ByVal dt As DataTable, ByVal name As String) As String()
+        Return dt.Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r(name))).ToArray()
+    End Function
+End Module
