@@ -107,13 +107,13 @@ Public Class AddNewUser
     End Sub
 
     ''' <summary>
-    ''' Closed without a new user: the first start ends the program; otherwise the current user's
-    ''' settings and language come back.
+    ''' Closed without a new user: with no user at all the program ends at once, from whatever
+    ''' dialogs are open; otherwise the current user's settings and language come back.
     ''' </summary>
     Private Sub AddNewUser_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If UserAdded Then Exit Sub
         If WType = FType.InitialApp Then
-            Application.Exit()
+            End
         Else
             MainForm.setMySetting()
             MainForm.setLocalResource(getGroupContext("en", "Language", My.Settings.SLang))

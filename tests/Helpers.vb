@@ -51,18 +51,25 @@ Public Module Helpers
     ''' </summary>
     Public Function Answer(ByVal action As Action, Optional ByVal handler As Action(Of Form) = Nothing) As List(Of String)
         Dim messages As New List(Of String)
-        Dim seen As New HashSet(Of Form)
-        For Each f As Form In Application.OpenForms
-            seen.Add(f)
-        Next
+        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
+        Dim failure As Exception = Nothing
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If f.GetType().Name = "MessageBoxForm" Then
                                            messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
                                            f.Close()
-                                       ElseIf seen.Add(f) AndAlso handler IsNot Nothing Then
-                                           handler(f)
+                                       ElseIf Not TypeOf f Is MainForm AndAlso seen.Add(f) AndAlso handler IsNot Nothing Then
+                                           ' Posted, so that the timer goes on closing the message
+                                           ' boxes that the handler's clicks show.
+                                           f.BeginInvoke(Sub()
+                                                             Try
+                                                                 handler(f)
+                                                             Catch ex As Exception
+                                                                 failure = If(failure, ex)
+                                                                 f.Close()
+                                                             End Try
+                                                         End Sub)
                                        End If
                                    Next
                                End Sub
@@ -73,6 +80,7 @@ Public Module Helpers
             timer.Stop()
             timer.Dispose()
         End Try
+        If failure IsNot Nothing Then Throw New Exception("A window's handler failed", failure)
         Return messages
     End Function
 
@@ -142,3 +150,51 @@ Public Module Store
         Return dt.Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r(name))).ToArray()
     End Function
 End Module
+
+''' <summary>
+''' A test that opens windows: it starts on a fresh data file and closes every window it leaves
+''' (Mono checks each box of a closing form, which may show messages).
+''' </summary>
+Public MustInherit Class UiTest
+    Implements IDisposable
+
+    Public Sub New()
+        Fresh()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Answer(Sub()
+                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                       f.Close()
+                       f.Dispose()
+                   Next
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The messages shown while the main window started.
+    ''' </summary>
+    Protected StartMessages As List(Of String)
+
+    ''' <summary>
+    ''' The main window as the program starts it, shown.
+    ''' </summary>
+    Protected Function Start(Optional ByVal handler As Action(Of Form) = Nothing) As MainForm
+        Dim main As MainForm = MainForm.Default
+        StartMessages = Answer(Sub() main.Show(), handler)
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' Fills the add-user dialog as a user would: settings, Next, ID and name, Save.
+    ''' </summary>
+    Protected Shared Sub FillNewUser(ByVal dlg As AddNewUser, ByVal uid As String, ByVal name As String, Optional ByVal lang As Integer = 1, Optional ByVal bgUnit As Integer = 1)
+        dlg.SoftwareSet1.CB_Language.SelectedValue = lang
+        dlg.SoftwareSet1.CB_BGUnit.SelectedValue = bgUnit
+        Click(dlg.BT_Next)
+        Dim profile As UserProfile = dlg.Controls.OfType(Of UserProfile)().Single()
+        profile.TB_UserID.Text = uid
+        profile.TB_UserName.Text = name
+        Click(dlg.BT_Save)
+    End Sub
+End Class
