@@ -169,7 +169,7 @@ Partial Class BGResultEditForm
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "BGResultEditForm"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "BGResultEditForm"
         Me.ResumeLayout(False)
 

@@ -199,7 +199,7 @@ Partial Class BPResultEditForm
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "BPResultEditForm"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "BPResultEditForm"
         Me.ResumeLayout(False)
 

@@ -146,6 +146,13 @@ Public Module Store
         Assert.Equal(1, Quiet(Function() New GetData(uid).AddBPData(Params(uid, day, ReadingTime(day.AddHours(hour)), 2, sys, dia, pulse, note))))
     End Sub
 
+    ''' <summary>
+    ''' A grid column's cells as the user sees them.
+    ''' </summary>
+    Public Function Cells(ByVal grid As DataGridView, ByVal name As String) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(name).FormattedValue)).ToArray()
+    End Function
+
     Public Function Column(ByVal dt As DataTable, ByVal name As String) As String()
         Return dt.Rows.Cast(Of DataRow).Select(Function(r) Convert.ToString(r(name))).ToArray()
     End Function

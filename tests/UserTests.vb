@@ -23,6 +23,23 @@ Public Class UserTests
     End Sub
 
     <Fact>
+    Public Sub StartShowsTheSavedUserOrElseTheFirstByNameAndFollowsTheShowType()
+        NewUser("u1", "Bob")
+        NewUser("u2", "Ann")
+        Settings.SUserID = "gone"
+        Dim main As MainForm = Start()
+        Assert.Equal({"u2", "Ann"}, {Settings.SUserID, main.CB_User.Text})
+        Assert.True(main.BT_BG.Visible And main.BT_BP.Visible)
+        Dim db As New DBAccess_OleDB("TeldalorData\Result.teldalor")
+        db.ExecuteCmd("update LanguageItem set LI_Context = 'BG' where LI_Type = 'ShowType'")
+        main.AdjustObj()
+        Assert.Equal({True, False}, {main.BT_BG.Visible, main.BT_BP.Visible})
+        db.ExecuteCmd("update LanguageItem set LI_Context = 'BP' where LI_Type = 'ShowType'")
+        main.AdjustObj()
+        Assert.Equal({False, True}, {main.BT_BG.Visible, main.BT_BP.Visible})
+    End Sub
+
+    <Fact>
     Public Sub NewUserDialogRefusesAnEmptyOrKnownIDAndCancelKeepsTheCurrentUser()
         NewUser("u1", "Ann")
         Dim main As MainForm = Start()
