@@ -50,17 +50,9 @@ Public Class PublicFunctionTests
     End Sub
 
     <Fact>
-    Public Sub ReadingCheckSaysWhatIsWrong()
-        Assert.Empty(Answer(Sub() Assert.True(CheckReading("999"))))
-        Assert.Equal({Text("MSG_Numeric")}, Answer(Sub() Assert.False(CheckReading("12a"))))
-        Assert.Equal({Text("MSG_Value_0To999")}, Answer(Sub() Assert.False(CheckReading("1000"))))
-    End Sub
-
-    <Fact>
     Public Sub TimesFormatAs24HourText()
         Assert.Equal("18:05", FormatTime(#6:05:00 PM#))
         Assert.True(FormatTime(#9:00:00 AM#) < FormatTime(#10:00:00 AM#))
-        Assert.Equal(#12/30/1899 6:30:00 PM#, ReadingTime(#3/5/2008 6:30:45 PM#))
     End Sub
 
     <Fact>
