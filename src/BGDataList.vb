@@ -107,6 +107,7 @@ Public Class BGDataList
         If e.RowIndex >= 0 Then
             Dim BGEdit As New BGResultEditForm(BGDataGridView1.Rows(e.RowIndex))
             BGEdit.ShowDialog()
+            BGEdit.Dispose()
         End If
         Apply_Data()
     End Sub
@@ -138,6 +139,7 @@ Public Class BGDataList
         ' A new reading gets the user ID, while edits get the selected grid row.
         Dim BGEdit As New BGResultEditForm(UserID)
         BGEdit.ShowDialog()
+        BGEdit.Dispose()
         Apply_Data()
     End Sub
 
@@ -161,6 +163,7 @@ Public Class BGDataList
         If BGDataGridView1.SelectedRows.Count > 0 Then
             Dim BGEdit As New BGResultEditForm(BGDataGridView1.SelectedRows(0))
             BGEdit.ShowDialog()
+            BGEdit.Dispose()
         End If
         Apply_Data()
     End Sub

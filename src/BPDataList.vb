@@ -93,6 +93,7 @@ Public Class BPDataList
         If e.RowIndex >= 0 Then
             Dim test As New BPResultEditForm(BPDataGridView1.Rows(e.RowIndex))
             test.ShowDialog()
+            test.Dispose()
         End If
         ' This also runs for a header double-click (RowIndex -1), so the grid always reloads.
         Apply_Data()
@@ -101,6 +102,7 @@ Public Class BPDataList
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim test As New BPResultEditForm(UserID)
         test.ShowDialog()
+        test.Dispose()
         Apply_Data()
     End Sub
 
@@ -108,6 +110,7 @@ Public Class BPDataList
         If BPDataGridView1.SelectedRows.Count > 0 Then
             Dim test As New BPResultEditForm(BPDataGridView1.SelectedRows(0))
             test.ShowDialog()
+            test.Dispose()
         End If
         Apply_Data()
     End Sub

@@ -236,13 +236,12 @@ Public Class GetData
             Dim DataAcc As New DBAccess_OleDB(DataDb)
             Dim sql As String
             ' LIType is upper-cased only for this test. LANGUAGENAME reads the LanguageName table,
-            ' visible rows only, in LI_Order. Any other type reads LanguageItem in code order, as
-            ' getLanguageItem2 does.
+            ' visible rows only, in OrderNo, whatever Lang is. Any other type reads LanguageItem in
+            ' code order, as getLanguageItem2 does.
             Select Case LIType.ToUpper
                 Case "LANGUAGENAME"
-                    sql = "select LI_Cde, LI_Context from LanguageName "
-                    sql = sql & " where LI_Type = '" & SqlStr(LIType) & "' "
-                    sql = sql & "  And LI_Language = '" & SqlStr(Lang) & "' and LI_Visible = 1 order by LI_Order"
+                    sql = "select LI_Cde, LanguageName as LI_Context from LanguageName "
+                    sql = sql & " where Visible = '1' order by OrderNo"
                 Case Else
                     sql = "select LI_Cde, LI_Context from LanguageItem "
                     sql = sql & " where LI_Type = '" & SqlStr(LIType) & "' "
@@ -325,6 +324,7 @@ Public Class GetData
             If dr.Read Then
                 strMeterID = dr.GetString(0)
             End If
+            dr.Close()
             Return strMeterID
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -347,6 +347,7 @@ Public Class GetData
             If dr.Read Then
                 strMeterID = dr.GetString(0)
             End If
+            dr.Close()
             Return strMeterID
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -367,6 +368,7 @@ Public Class GetData
             If dr.Read Then
                 strMeterName = dr.GetString(0)
             End If
+            dr.Close()
             Return strMeterName
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -392,6 +394,7 @@ Public Class GetData
             If dr.Read Then
                 strMeterName = dr.GetString(0)
             End If
+            dr.Close()
             Return strMeterName
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -412,6 +415,7 @@ Public Class GetData
             If dr.Read Then
                 strShowType = dr.GetString(0)
             End If
+            dr.Close()
             Return strShowType
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -1158,6 +1162,7 @@ Public Class GetData
                 ' Catch and returns False.
                 ct = Convert.ToInt16(dr.GetValue(0))
             End If
+            dr.Close()
             If ct > 0 Then Return True
             Return False
         Catch ex As Exception
@@ -1181,6 +1186,7 @@ Public Class GetData
             If dr.Read Then
                 ct = Convert.ToInt16(dr.GetValue(0))
             End If
+            dr.Close()
             If ct > 0 Then Return True
             Return False
         Catch ex As Exception
@@ -1201,6 +1207,7 @@ Public Class GetData
             If dr.Read Then
                 ct = Convert.ToInt32(dr.GetValue(0))
             End If
+            dr.Close()
             If ct > 0 Then Return False
             Return True
         Catch ex As Exception
@@ -1223,6 +1230,7 @@ Public Class GetData
             If dr.Read Then
                 ct = Convert.ToInt16(dr.GetValue(0))
             End If
+            dr.Close()
             Return ct
         Catch ex As Exception
             MessageBox.Show("aaa" & ex.Message)

@@ -158,6 +158,7 @@ Public Class SoftwareSet
 
     Private Sub CB_Meter_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
+            If PB_MeterPicture.Image IsNot Nothing Then PB_MeterPicture.Image.Dispose()
             PB_MeterPicture.Image = Image.FromFile("image\" + CB_Meter.Text + ".jpg")
         Catch
             PB_MeterPicture.Image = Nothing
@@ -272,6 +273,7 @@ Public Class SoftwareSet
     ''' </summary>
     Private Sub CB_Meter_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
+            If PB_MeterPicture.Image IsNot Nothing Then PB_MeterPicture.Image.Dispose()
             PB_MeterPicture.Image = Image.FromFile("image\" + CB_Meter.Text + ".jpg")
         Catch
             PB_MeterPicture.Image = Nothing

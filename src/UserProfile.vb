@@ -413,14 +413,16 @@ Public Class UserProfile
     ''' data tab is painted. Its visibility depends on which page last repainted.
     ''' </summary>
     Private Sub TabPage1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TabPage1.Paint
-        Dim brsh As New Drawing.Drawing2D.LinearGradientBrush(e.ClipRectangle, Color.White, Color.SteelBlue, Drawing.Drawing2D.LinearGradientMode.Vertical)
+        Dim brsh As New Drawing.Drawing2D.LinearGradientBrush(TabPage1.ClientRectangle, Color.White, Color.SteelBlue, Drawing.Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(brsh, e.ClipRectangle)
+        brsh.Dispose()
         PB_Default.Visible = False
     End Sub
 
     Private Sub TabPage2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TabPage2.Paint
-        Dim brsh As New Drawing.Drawing2D.LinearGradientBrush(e.ClipRectangle, Color.White, Color.SteelBlue, Drawing.Drawing2D.LinearGradientMode.Vertical)
+        Dim brsh As New Drawing.Drawing2D.LinearGradientBrush(TabPage2.ClientRectangle, Color.White, Color.SteelBlue, Drawing.Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(brsh, e.ClipRectangle)
+        brsh.Dispose()
         PB_Default.Visible = True
     End Sub
 

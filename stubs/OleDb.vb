@@ -119,6 +119,13 @@ Namespace Global.System.Data.OleDb
         Public Function GetString(ByVal ordinal As Integer) As String
             Return CStr(Me.GetValue(ordinal))
         End Function
+
+        ''' <summary>
+        ''' The connection closed when the rows were read, so this only ends the reading.
+        ''' </summary>
+        Public Sub Close()
+            Row = Table.Rows.Count
+        End Sub
     End Class
 
     ''' <summary>

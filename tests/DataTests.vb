@@ -49,6 +49,7 @@ Public Class DataTests
         cb.ComboBox1.SelectedValue = CInt(GetData.ChartGroup.MWeek)
         Assert.Equal("星期", cb.ComboBox1.Text)
         cb.FindForm().Close()
+        Assert.Equal({"English", "繁體中文"}, Column(Quiet(Function() gd.getLanguageItem("LanguageName", "zh-TW")), "LI_Context"))
     End Sub
 
     <Fact>

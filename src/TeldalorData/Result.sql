@@ -15,14 +15,11 @@ CREATE TABLE MResult (MR_AutoID INTEGER PRIMARY KEY AUTOINCREMENT, MR_UserID TEX
   MR_Value3 REAL, MR_Note TEXT COLLATE NOCASE, MR_UploadDate DATETIME);
 CREATE TABLE LanguageItem (LI_Type TEXT COLLATE NOCASE, LI_Language TEXT COLLATE NOCASE, LI_Cde INT,
   LI_Context TEXT COLLATE NOCASE);
-CREATE TABLE LanguageName (LI_Cde INT, LanguageName TEXT COLLATE NOCASE, Visible INT, OrderNo INT,
-  LI_Type TEXT COLLATE NOCASE, LI_Language TEXT COLLATE NOCASE, LI_Context TEXT COLLATE NOCASE,
-  LI_Visible INT, LI_Order INT);
+CREATE TABLE LanguageName (LI_Cde INT, LanguageName TEXT COLLATE NOCASE, Visible INT, OrderNo INT);
 CREATE TABLE MeterInfo (MeterName TEXT COLLATE NOCASE, MeterID TEXT COLLATE NOCASE, OrderNo INT, Visible INT);
 CREATE TABLE LiveUpdate (UP_AutoID INTEGER PRIMARY KEY AUTOINCREMENT, UP_RemotePath TEXT);
 
-INSERT INTO LanguageName VALUES (1, 'English', 1, 1, 'LanguageName', 'en', 'English', 1, 1),
-  (2, '繁體中文', 1, 2, 'LanguageName', 'en', 'Traditional Chinese', 1, 2);
+INSERT INTO LanguageName VALUES (1, 'English', 1, 1), (2, '繁體中文', 1, 2);
 INSERT INTO MeterInfo VALUES ('Meter TD42A', 'TD42A', 1, 1), ('Meter BG100', 'BG100', 2, 1);
 INSERT INTO LanguageItem VALUES ('slot', 'en', 0, 'All'),
   ('slot', 'zh-TW', 0, '全部'),
