@@ -29,7 +29,7 @@ Public Class ChartGroupComboBox
     Public Sub addChartGroupData()
         ' The language is read from settings on every call, so calling again after a language
         ' change reloads the list.
-        Lang = PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang)
+        Lang = PublicFunction.getGroupContext("en", "Language", My.Settings.SLang)
         ChartGroupData = New GetData
         Me.ComboBox1.DataSource = ChartGroupData.getLanguageItem("chartgroup", Lang)
         Me.ComboBox1.DisplayMember = "LI_Context"

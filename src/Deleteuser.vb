@@ -187,13 +187,13 @@ Public Class DeleteUser
         ' The first remaining user in name order becomes the current user and is saved before the
         ' main form reloads its settings.
         If DT.Rows.Count > 0 Then
-            With My.Settings.Default
+            With My.Settings
                 .SUserID = Convert.ToString(DT.Rows(0).Item("UP_UserID"))
                 .SUserName = Convert.ToString(DT.Rows(0).Item("UP_Name"))
                 .Save()
             End With
             MainForm.Default.setMySetting()
-            MainForm.Default.setLocalResource(PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang))
+            MainForm.Default.setLocalResource(PublicFunction.getGroupContext("en", "Language", My.Settings.SLang))
             MainForm.Default.REflashCombo()
             MainForm.Default.P_Panel = 0
             MainForm.Default.OpenPanel(MainForm.Default.P_Panel)

@@ -14,7 +14,7 @@ Public Class SlotComboBox
     End Sub
 
     Public Sub addSlotData()
-        Dim Lang As String = PublicFunction.getGroupContext("en", "Language", My.Settings.Default.SLang)
+        Dim Lang As String = PublicFunction.getGroupContext("en", "Language", My.Settings.SLang)
         Me.ComboBox1.DataSource = New GetData().getSlotItem(Lang, CBType)
         Me.ComboBox1.DisplayMember = "LI_Context"
         Me.ComboBox1.ValueMember = "LI_Cde"

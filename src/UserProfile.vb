@@ -3,7 +3,7 @@ Imports System.Windows.Forms.DateTimePicker
 Public Class UserProfile
     Private UserID As String
     Private WType As UserProfileType
-    Private Lang As String = getGroupContext("en", "Language", My.Settings.Default.SLang)
+    Private Lang As String = getGroupContext("en", "Language", My.Settings.SLang)
     Private AutoID As Integer
     Private ShowType As String
 
@@ -51,11 +51,11 @@ Public Class UserProfile
 
         ' SHeightUnit 2 splits height into feet and inches across two boxes. Unit 1 uses one box,
         ' labelled from the HeightUnit settings group.
-        Select Case My.Settings.Default.SHeightUnit
+        Select Case My.Settings.SHeightUnit
             Case 1
                 Me.TB_Height1.Visible = False
                 Me.Label22.Visible = False
-                Me.Label21.Text = getGroupContext("en", "HeightUnit", My.Settings.Default.SHeightUnit)
+                Me.Label21.Text = getGroupContext("en", "HeightUnit", My.Settings.SHeightUnit)
             Case 2
                 Me.TB_Height1.Visible = True
                 Me.Label22.Visible = True
@@ -63,11 +63,11 @@ Public Class UserProfile
                 Me.Label22.Text = "in."
         End Select
 
-        Me.Label23.Text = getGroupContext("en", "WeightUnit", My.Settings.Default.SWeightUnit)
-        Me.Label24.Text = getGroupContext("en", "BGUnit", My.Settings.Default.SBGUnit)
+        Me.Label23.Text = getGroupContext("en", "WeightUnit", My.Settings.SWeightUnit)
+        Me.Label24.Text = getGroupContext("en", "BGUnit", My.Settings.SBGUnit)
         ' Both BP rows show the same unit label, since systolic and diastolic share SBPUnit.
-        Me.Label25.Text = getGroupContext("en", "BPUnit", My.Settings.Default.SBPUnit)
-        Me.Label26.Text = getGroupContext("en", "BPUnit", My.Settings.Default.SBPUnit)
+        Me.Label25.Text = getGroupContext("en", "BPUnit", My.Settings.SBPUnit)
+        Me.Label26.Text = getGroupContext("en", "BPUnit", My.Settings.SBPUnit)
 
         Select Case Me.WType
             Case UserProfileType.Edit
@@ -90,10 +90,10 @@ Public Class UserProfile
                 ' With unit 1 the whole value sits in UP_Height and the fraction is dropped for
                 ' display, so 172.6 shows as 172. The inch box gets "0" so Check_Inch has a number
                 ' if it runs.
-                If My.Settings.Default.SHeightUnit = 1 Then
+                If My.Settings.SHeightUnit = 1 Then
                     Me.TB_Height.Text = Convert.ToString(Math.Floor(Convert.ToSingle(dt.Rows(0)("UP_Height"))))
                     Me.TB_Height1.Text = "0"
-                ElseIf My.Settings.Default.SHeightUnit = 2 Then
+                ElseIf My.Settings.SHeightUnit = 2 Then
                     ' With unit 2, feet and inches come from separate columns, UP_Height1 and
                     ' UP_Height2.
                     Me.TB_Height.Text = Convert.ToString(dt.Rows(0)("UP_Height1"))
@@ -102,7 +102,7 @@ Public Class UserProfile
                 Me.TB_Weight.Text = chFormValue_Weight(Convert.ToSingle(dt.Rows(0)("UP_Weight"))).ToString
                 ' Both glucose column pairs are kept on save. Only the pair that matches the
                 ' current unit setting is shown here.
-                If My.Settings.Default.SBGUnit = 1 Then
+                If My.Settings.SBGUnit = 1 Then
                     Me.TB_TargetU.Text = Convert.ToString(dt.Rows(0)("UP_TargetU"))
                     Me.TB_TargetL.Text = Convert.ToString(dt.Rows(0)("UP_TargetL"))
                 Else
@@ -111,7 +111,7 @@ Public Class UserProfile
                 End If
                 ' Unit 1 reads BP targets through Convert.ToInt32, which rounds half to even, so
                 ' 120.5 loads as 120. The other unit keeps the fraction.
-                If My.Settings.Default.SBPUnit = 1 Then
+                If My.Settings.SBPUnit = 1 Then
                     Me.TB_Sys_TragetL.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Sys_TargetL"))).ToString
                     Me.TB_Sys_TragetU.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Sys_TargetU"))).ToString
                     Me.TB_Dia_TragetL.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Dia_TargetL"))).ToString
@@ -257,7 +257,7 @@ Public Class UserProfile
         Oleds.Parameters.AddWithValue("UP_Sex", If(Me.RB_Male.Checked = True, 0, 1))
         ' Only one height form is stored per row. Unit 1 fills UP_Height and zeroes the feet and
         ' inch columns. Unit 2 does the reverse.
-        If My.Settings.Default.SHeightUnit = 1 Then
+        If My.Settings.SHeightUnit = 1 Then
             ' Convert.ToSingle throws on text that is not numeric. PB_Save_Click runs the Check_
             ' functions first, so this line is only reached with parsed text.
             Oleds.Parameters.AddWithValue("UP_Height", Convert.ToSingle(Me.TB_Height.Text))
@@ -271,7 +271,7 @@ Public Class UserProfile
         Oleds.Parameters.AddWithValue("UP_Weight", chDBValue_Weight(Convert.ToSingle(Me.TB_Weight.Text)))
         ' The value entered goes into the column for the current unit. The other column gets the
         ' converted value (BGValue1 or BGValue2), so both columns always hold the same target.
-        If My.Settings.Default.SBGUnit = 1 Then
+        If My.Settings.SBGUnit = 1 Then
             Oleds.Parameters.AddWithValue("UP_TargetU", Convert.ToSingle(Me.TB_TargetU.Text))
             Oleds.Parameters.AddWithValue("UP_TargetU1", BGValue1(Convert.ToSingle(Me.TB_TargetU.Text)))
             Oleds.Parameters.AddWithValue("UP_TargetL", Convert.ToSingle(Me.TB_TargetL.Text))
@@ -339,7 +339,7 @@ Public Class UserProfile
         End If
 
         ' The inch box is checked only in feet/inch mode. With unit 1 it is hidden and not saved.
-        If My.Settings.Default.SHeightUnit = 2 Then
+        If My.Settings.SHeightUnit = 2 Then
             'Check Inch
             If Not Check_Inch() Then
                 Exit Sub
@@ -456,7 +456,7 @@ Public Class UserProfile
             Return False
         End If
 
-        Select Case My.Settings.Default.SHeightUnit
+        Select Case My.Settings.SHeightUnit
             Case 2
                 If CheckTypeAndRange2(Me.TB_Height.Text, 0, 99) = False Then
                     MsgBox(MainForm.rm.GetString("MSG_Value_0To99"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
@@ -506,7 +506,7 @@ Public Class UserProfile
         Dim Glucose As Double
         ' Glucose unit 1 takes whole numbers only. Other units use NumberStyles.Any with invariant
         ' culture, so decimals must use a point, e.g. "5.5". In both cases the range is 0 to 999.
-        If My.Settings.Default.SBGUnit = 1 Then
+        If My.Settings.SBGUnit = 1 Then
             If Double.TryParse(Me.TB_TargetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Glucose) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
@@ -527,7 +527,7 @@ Public Class UserProfile
 
     Private Function Check_Glucose_Height() As Boolean
         Dim Glucose As Double
-        If My.Settings.Default.SBGUnit = 1 Then
+        If My.Settings.SBGUnit = 1 Then
             If Double.TryParse(Me.TB_TargetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Glucose) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
@@ -551,7 +551,7 @@ Public Class UserProfile
         Dim gibi As Double
         ' Same rule as glucose: BP unit 1 requires whole numbers, and other units accept invariant
         ' decimals.
-        If My.Settings.Default.SBPUnit = 1 Then
+        If My.Settings.SBPUnit = 1 Then
             If Double.TryParse(Me.TB_Sys_TragetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
@@ -573,7 +573,7 @@ Public Class UserProfile
     Private Function Check_SysBlood_Height() As Boolean
         '血壓收縮壓
         Dim gibi As Double
-        If My.Settings.Default.SBPUnit = 1 Then
+        If My.Settings.SBPUnit = 1 Then
             If Double.TryParse(Me.TB_Sys_TragetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
@@ -595,7 +595,7 @@ Public Class UserProfile
     Private Function Check_DiaBlood_Low() As Boolean
         '血壓舒張壓
         Dim gibi As Double
-        If My.Settings.Default.SBPUnit = 1 Then
+        If My.Settings.SBPUnit = 1 Then
             If Double.TryParse(Me.TB_Dia_TragetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
@@ -617,7 +617,7 @@ Public Class UserProfile
     Private Function Check_DiaBlood_Height() As Boolean
         '血壓舒張壓
         Dim gibi As Double
-        If My.Settings.Default.SBPUnit = 1 Then
+        If My.Settings.SBPUnit = 1 Then
             If Double.TryParse(Me.TB_Dia_TragetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
@@ -672,7 +672,7 @@ Public Class UserProfile
         ' An invalid or inverted low bound is replaced with 80 in unit 1. In other units, 80 is
         ' passed through chFormValue_BG instead.
         If wrongValue Then
-            If My.Settings.Default.SBGUnit = 1 Then
+            If My.Settings.SBGUnit = 1 Then
                 Me.TB_TargetL.Text = "80"
             Else
                 Me.TB_TargetL.Text = Convert.ToString(chFormValue_BG(Convert.ToSingle(80)))
@@ -697,7 +697,7 @@ Public Class UserProfile
         ' Fallbacks for systolic are 90 low and 120 high. Diastolic uses 60 low and 90 high. Units
         ' other than 1 pass these through chFormValue_BP.
         If wrongValue Then
-            If My.Settings.Default.SBPUnit = 1 Then
+            If My.Settings.SBPUnit = 1 Then
                 Me.TB_Sys_TragetL.Text = "90"
             Else
                 Me.TB_Sys_TragetL.Text = Convert.ToString(chFormValue_BP(Convert.ToSingle(90)))
@@ -720,7 +720,7 @@ Public Class UserProfile
         End If
 
         If wrongvalue Then
-            If My.Settings.Default.SBPUnit = 1 Then
+            If My.Settings.SBPUnit = 1 Then
                 Me.TB_Dia_TragetL.Text = "60"
             Else
                 Me.TB_Dia_TragetL.Text = Convert.ToString(chFormValue_BP(Convert.ToSingle(60)))
@@ -747,7 +747,7 @@ Public Class UserProfile
         End If
 
         If wrongValue Then
-            If My.Settings.Default.SBGUnit = 1 Then
+            If My.Settings.SBGUnit = 1 Then
                 Me.TB_TargetU.Text = "140"
             Else
                 Me.TB_TargetU.Text = Convert.ToString(chFormValue_BG(Convert.ToSingle(140)))
@@ -769,7 +769,7 @@ Public Class UserProfile
             wrongvalue = True
         End If
         If wrongvalue Then
-            If My.Settings.Default.SBPUnit = 1 Then
+            If My.Settings.SBPUnit = 1 Then
                 Me.TB_Sys_TragetU.Text = "120"
             Else
                 Me.TB_Sys_TragetU.Text = Convert.ToString(chFormValue_BP(Convert.ToSingle(120)))
@@ -791,7 +791,7 @@ Public Class UserProfile
             wrongvalue = True
         End If
         If wrongvalue Then
-            If My.Settings.Default.SBPUnit = 1 Then
+            If My.Settings.SBPUnit = 1 Then
                 Me.TB_Dia_TragetU.Text = "90"
             Else
                 Me.TB_Dia_TragetU.Text = Convert.ToString(chFormValue_BP(Convert.ToSingle(90)))
