@@ -125,7 +125,7 @@ Public Class GetData
             Dim DataAcc As New DBAccess_OleDB(DataDb)
             Dim sql As String
             sql = "delete from MResult where MR_AutoID = " & delID
-            Return Convert.ToInt32(DataAcc.ExecuteCmd(sql))
+            Return DataAcc.ExecuteCmd(sql)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             Return 0
@@ -1344,8 +1344,7 @@ Public Class GetData
             dt = DataAcc.GetDataTable(sql)
             ' With several profiles of the same name, the first row returned wins. No match makes
             ' Rows(0) throw, so the user sees the message and gets "".
-            Dim tmp As String = Convert.ToString(dt.Rows(0).Item("UP_UserID"))
-            Return tmp
+            Return Convert.ToString(dt.Rows(0).Item("UP_UserID"))
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             Return ""
@@ -1473,8 +1472,7 @@ Public Class GetData
             dt = DataAcc.GetDataTable(sql)
             ' An empty LiveUpdate table makes Rows(0) throw. Unlike the other methods, the Catch
             ' shows no message and returns Nothing.
-            Dim tmp As String = Convert.ToString(dt.Rows(0).Item("UP_RemotePath"))
-            Return tmp
+            Return Convert.ToString(dt.Rows(0).Item("UP_RemotePath"))
         Catch ex As Exception
             Return Nothing
         End Try

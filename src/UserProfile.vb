@@ -277,9 +277,9 @@ Public Class UserProfile
             Oleds.Parameters.AddWithValue("UP_TargetL", Convert.ToSingle(Me.TB_TargetL.Text))
             Oleds.Parameters.AddWithValue("UP_TargetL1", BGValue1(Convert.ToSingle(Me.TB_TargetL.Text)))
         Else
-            Oleds.Parameters.AddWithValue("UP_TargetU", Convert.ToSingle(BGValue2(Convert.ToSingle(Me.TB_TargetU.Text))))
+            Oleds.Parameters.AddWithValue("UP_TargetU", BGValue2(Convert.ToSingle(Me.TB_TargetU.Text)))
             Oleds.Parameters.AddWithValue("UP_TargetU1", Convert.ToSingle(Me.TB_TargetU.Text))
-            Oleds.Parameters.AddWithValue("UP_TargetL", Convert.ToSingle(BGValue2(Convert.ToSingle(Me.TB_TargetL.Text))))
+            Oleds.Parameters.AddWithValue("UP_TargetL", BGValue2(Convert.ToSingle(Me.TB_TargetL.Text)))
             Oleds.Parameters.AddWithValue("UP_TargetL1", Convert.ToSingle(Me.TB_TargetL.Text))
         End If
         ' Only ends 1 to 7 are saved. Slot 8 always ends at 23:59, and every start is derived on
@@ -675,7 +675,7 @@ Public Class UserProfile
             If My.Settings.SBGUnit = 1 Then
                 Me.TB_TargetL.Text = "80"
             Else
-                Me.TB_TargetL.Text = Convert.ToString(chFormValue_BG(Convert.ToSingle(80)))
+                Me.TB_TargetL.Text = Convert.ToString(chFormValue_BG(80))
             End If
 
             Me.TB_TargetL.Focus()
@@ -700,7 +700,7 @@ Public Class UserProfile
             If My.Settings.SBPUnit = 1 Then
                 Me.TB_Sys_TragetL.Text = "90"
             Else
-                Me.TB_Sys_TragetL.Text = Convert.ToString(chFormValue_BP(Convert.ToSingle(90)))
+                Me.TB_Sys_TragetL.Text = Convert.ToString(chFormValue_BP(90))
             End If
 
             Me.TB_Sys_TragetL.Focus()
@@ -723,7 +723,7 @@ Public Class UserProfile
             If My.Settings.SBPUnit = 1 Then
                 Me.TB_Dia_TragetL.Text = "60"
             Else
-                Me.TB_Dia_TragetL.Text = Convert.ToString(chFormValue_BP(Convert.ToSingle(60)))
+                Me.TB_Dia_TragetL.Text = Convert.ToString(chFormValue_BP(60))
             End If
 
             Me.TB_Dia_TragetL.Focus()
@@ -750,7 +750,7 @@ Public Class UserProfile
             If My.Settings.SBGUnit = 1 Then
                 Me.TB_TargetU.Text = "140"
             Else
-                Me.TB_TargetU.Text = Convert.ToString(chFormValue_BG(Convert.ToSingle(140)))
+                Me.TB_TargetU.Text = Convert.ToString(chFormValue_BG(140))
             End If
 
             Me.TB_TargetU.Focus()
@@ -772,7 +772,7 @@ Public Class UserProfile
             If My.Settings.SBPUnit = 1 Then
                 Me.TB_Sys_TragetU.Text = "120"
             Else
-                Me.TB_Sys_TragetU.Text = Convert.ToString(chFormValue_BP(Convert.ToSingle(120)))
+                Me.TB_Sys_TragetU.Text = Convert.ToString(chFormValue_BP(120))
             End If
 
             Me.TB_Sys_TragetU.Focus()
@@ -794,7 +794,7 @@ Public Class UserProfile
             If My.Settings.SBPUnit = 1 Then
                 Me.TB_Dia_TragetU.Text = "90"
             Else
-                Me.TB_Dia_TragetU.Text = Convert.ToString(chFormValue_BP(Convert.ToSingle(90)))
+                Me.TB_Dia_TragetU.Text = Convert.ToString(chFormValue_BP(90))
             End If
 
             Me.TB_Dia_TragetU.Focus()
