@@ -236,8 +236,8 @@ Public Class UserProfile
             ' Only after the value is accepted does the next slot's start move to this end plus
             ' one minute. The slots then stay back to back with no gap, e.g. Time3 = 10:30 makes
             ' Time4_B 10:31.
-            Dim control_name2 As DateTimePicker = GetFormControlByName(Me.TableLayoutPanel2, dtp_name1.Substring(0, 8) + Convert.ToString(Convert.ToInt32(dtp_name1.Substring(8, 1)) + 1) + "_B")
-            control_name2.Value = DateAdd(DateInterval.Minute, 1, CType(sender, DateTimePicker).Value)
+            Dim control_N_B As DateTimePicker = GetFormControlByName(Me.TableLayoutPanel2, dtp_name1.Substring(0, 8) + Convert.ToString(Convert.ToInt32(dtp_name1.Substring(8, 1)) + 1) + "_B")
+            control_N_B.Value = DateAdd(DateInterval.Minute, 1, CType(sender, DateTimePicker).Value)
         End If
 
     End Sub
@@ -248,59 +248,59 @@ Public Class UserProfile
     ''' editing.
     ''' </summary>
     Private Function getParameters() As OleDbParameterCollection
-        Dim Oleds As New OleDbCommand
+        Dim cmd As New OleDbCommand
 
-        Oleds.Parameters.AddWithValue("UP_UserID", Me.TB_UserID.Text.Trim)
-        Oleds.Parameters.AddWithValue("UP_Name", Me.TB_UserName.Text.Trim)
+        cmd.Parameters.AddWithValue("UP_UserID", Me.TB_UserID.Text.Trim)
+        cmd.Parameters.AddWithValue("UP_Name", Me.TB_UserName.Text.Trim)
         ' Only the date part of the birthday is stored.
-        Oleds.Parameters.AddWithValue("UP_Birthdat", Me.DTP_Birthday.Value.Date)
-        Oleds.Parameters.AddWithValue("UP_Sex", If(Me.RB_Male.Checked = True, 0, 1))
+        cmd.Parameters.AddWithValue("UP_Birthdat", Me.DTP_Birthday.Value.Date)
+        cmd.Parameters.AddWithValue("UP_Sex", If(Me.RB_Male.Checked = True, 0, 1))
         ' Only one height form is stored per row. Unit 1 fills UP_Height and zeroes the feet and
         ' inch columns. Unit 2 does the reverse.
         If My.Settings.SHeightUnit = 1 Then
             ' Convert.ToSingle throws on text that is not numeric. PB_Save_Click runs the Check_
             ' functions first, so this line is only reached with parsed text.
-            Oleds.Parameters.AddWithValue("UP_Height", Convert.ToSingle(Me.TB_Height.Text))
-            Oleds.Parameters.AddWithValue("UP_Height1", 0)
-            Oleds.Parameters.AddWithValue("UP_Height2", 0)
+            cmd.Parameters.AddWithValue("UP_Height", Convert.ToSingle(Me.TB_Height.Text))
+            cmd.Parameters.AddWithValue("UP_Height1", 0)
+            cmd.Parameters.AddWithValue("UP_Height2", 0)
         Else
-            Oleds.Parameters.AddWithValue("UP_Height", 0)
-            Oleds.Parameters.AddWithValue("UP_Height1", Convert.ToSingle(Me.TB_Height.Text))
-            Oleds.Parameters.AddWithValue("UP_Height2", Convert.ToSingle(Me.TB_Height1.Text))
+            cmd.Parameters.AddWithValue("UP_Height", 0)
+            cmd.Parameters.AddWithValue("UP_Height1", Convert.ToSingle(Me.TB_Height.Text))
+            cmd.Parameters.AddWithValue("UP_Height2", Convert.ToSingle(Me.TB_Height1.Text))
         End If
-        Oleds.Parameters.AddWithValue("UP_Weight", chDBValue_Weight(Convert.ToSingle(Me.TB_Weight.Text)))
+        cmd.Parameters.AddWithValue("UP_Weight", chDBValue_Weight(Convert.ToSingle(Me.TB_Weight.Text)))
         ' The value entered goes into the column for the current unit. The other column gets the
         ' converted value (BGValue1 or BGValue2), so both columns always hold the same target.
         If My.Settings.SBGUnit = 1 Then
-            Oleds.Parameters.AddWithValue("UP_TargetU", Convert.ToSingle(Me.TB_TargetU.Text))
-            Oleds.Parameters.AddWithValue("UP_TargetU1", BGValue1(Convert.ToSingle(Me.TB_TargetU.Text)))
-            Oleds.Parameters.AddWithValue("UP_TargetL", Convert.ToSingle(Me.TB_TargetL.Text))
-            Oleds.Parameters.AddWithValue("UP_TargetL1", BGValue1(Convert.ToSingle(Me.TB_TargetL.Text)))
+            cmd.Parameters.AddWithValue("UP_TargetU", Convert.ToSingle(Me.TB_TargetU.Text))
+            cmd.Parameters.AddWithValue("UP_TargetU1", BGValue1(Convert.ToSingle(Me.TB_TargetU.Text)))
+            cmd.Parameters.AddWithValue("UP_TargetL", Convert.ToSingle(Me.TB_TargetL.Text))
+            cmd.Parameters.AddWithValue("UP_TargetL1", BGValue1(Convert.ToSingle(Me.TB_TargetL.Text)))
         Else
-            Oleds.Parameters.AddWithValue("UP_TargetU", BGValue2(Convert.ToSingle(Me.TB_TargetU.Text)))
-            Oleds.Parameters.AddWithValue("UP_TargetU1", Convert.ToSingle(Me.TB_TargetU.Text))
-            Oleds.Parameters.AddWithValue("UP_TargetL", BGValue2(Convert.ToSingle(Me.TB_TargetL.Text)))
-            Oleds.Parameters.AddWithValue("UP_TargetL1", Convert.ToSingle(Me.TB_TargetL.Text))
+            cmd.Parameters.AddWithValue("UP_TargetU", BGValue2(Convert.ToSingle(Me.TB_TargetU.Text)))
+            cmd.Parameters.AddWithValue("UP_TargetU1", Convert.ToSingle(Me.TB_TargetU.Text))
+            cmd.Parameters.AddWithValue("UP_TargetL", BGValue2(Convert.ToSingle(Me.TB_TargetL.Text)))
+            cmd.Parameters.AddWithValue("UP_TargetL1", Convert.ToSingle(Me.TB_TargetL.Text))
         End If
         ' Only ends 1 to 7 are saved. Slot 8 always ends at 23:59, and every start is derived on
         ' load.
-        Oleds.Parameters.AddWithValue("UP_Time1", FormatTime(Me.DTP_Time1.Value))
-        Oleds.Parameters.AddWithValue("UP_Time2", FormatTime(Me.DTP_Time2.Value))
-        Oleds.Parameters.AddWithValue("UP_Time3", FormatTime(Me.DTP_Time3.Value))
-        Oleds.Parameters.AddWithValue("UP_Time4", FormatTime(Me.DTP_Time4.Value))
-        Oleds.Parameters.AddWithValue("UP_Time5", FormatTime(Me.DTP_Time5.Value))
-        Oleds.Parameters.AddWithValue("UP_Time6", FormatTime(Me.DTP_Time6.Value))
-        Oleds.Parameters.AddWithValue("UP_Time7", FormatTime(Me.DTP_Time7.Value))
-        Oleds.Parameters.AddWithValue("UP_Sys_TargetU", chDBValue_BP(Convert.ToSingle(Me.TB_Sys_TragetU.Text)))
-        Oleds.Parameters.AddWithValue("UP_Sys_TargetL", chDBValue_BP(Convert.ToSingle(Me.TB_Sys_TragetL.Text)))
-        Oleds.Parameters.AddWithValue("UP_Dia_TargetU", chDBValue_BP(Convert.ToSingle(Me.TB_Dia_TragetU.Text)))
-        Oleds.Parameters.AddWithValue("UP_Dia_TargetL", chDBValue_BP(Convert.ToSingle(Me.TB_Dia_TragetL.Text)))
+        cmd.Parameters.AddWithValue("UP_Time1", FormatTime(Me.DTP_Time1.Value))
+        cmd.Parameters.AddWithValue("UP_Time2", FormatTime(Me.DTP_Time2.Value))
+        cmd.Parameters.AddWithValue("UP_Time3", FormatTime(Me.DTP_Time3.Value))
+        cmd.Parameters.AddWithValue("UP_Time4", FormatTime(Me.DTP_Time4.Value))
+        cmd.Parameters.AddWithValue("UP_Time5", FormatTime(Me.DTP_Time5.Value))
+        cmd.Parameters.AddWithValue("UP_Time6", FormatTime(Me.DTP_Time6.Value))
+        cmd.Parameters.AddWithValue("UP_Time7", FormatTime(Me.DTP_Time7.Value))
+        cmd.Parameters.AddWithValue("UP_Sys_TargetU", chDBValue_BP(Convert.ToSingle(Me.TB_Sys_TragetU.Text)))
+        cmd.Parameters.AddWithValue("UP_Sys_TargetL", chDBValue_BP(Convert.ToSingle(Me.TB_Sys_TragetL.Text)))
+        cmd.Parameters.AddWithValue("UP_Dia_TargetU", chDBValue_BP(Convert.ToSingle(Me.TB_Dia_TragetU.Text)))
+        cmd.Parameters.AddWithValue("UP_Dia_TargetL", chDBValue_BP(Convert.ToSingle(Me.TB_Dia_TragetL.Text)))
 
         If Me.WType = UserProfileType.Edit Then
-            Oleds.Parameters.AddWithValue("UP_AutoID", Me.AutoID)
+            cmd.Parameters.AddWithValue("UP_AutoID", Me.AutoID)
         End If
 
-        Return Oleds.Parameters
+        Return cmd.Parameters
     End Function
 
     Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage1.Click
@@ -355,7 +355,7 @@ Public Class UserProfile
         If Not Check_Glucose_Low() Then
             Exit Sub
         End If
-        If Not Check_Glucose_Height() Then
+        If Not Check_Glucose_High() Then
             Exit Sub
         End If
         Dim tr As String
@@ -369,7 +369,7 @@ Public Class UserProfile
         If Not Check_SysBlood_Low() Then
             Exit Sub
         End If
-        If Not Check_SysBlood_Height() Then
+        If Not Check_SysBlood_High() Then
             Exit Sub
         End If
         tr = Compare2Num(Me.TB_Sys_TragetL.Text, Me.TB_Sys_TragetU.Text)
@@ -382,7 +382,7 @@ Public Class UserProfile
         If Not Check_DiaBlood_Low() Then
             Exit Sub
         End If
-        If Not Check_DiaBlood_Height() Then
+        If Not Check_DiaBlood_High() Then
             Exit Sub
         End If
         tr = Compare2Num(Me.TB_Dia_TragetL.Text, Me.TB_Dia_TragetU.Text)
@@ -438,8 +438,8 @@ Public Class UserProfile
     ''' Returns the localized message when the low value is above the high one, and an empty string
     ''' otherwise. Equal bounds pass. Both strings must already parse as numbers.
     ''' </summary>
-    Private Function Compare2Num(ByVal low As String, ByVal height As String) As String
-        If Convert.ToSingle(low) > Convert.ToSingle(height) Then
+    Private Function Compare2Num(ByVal low As String, ByVal high As String) As String
+        If Convert.ToSingle(low) > Convert.ToSingle(high) Then
             Return MainForm.rm.GetString("MSG_Upper_Lower")
         Else
             Return ""
@@ -525,7 +525,7 @@ Public Class UserProfile
         Return True
     End Function
 
-    Private Function Check_Glucose_Height() As Boolean
+    Private Function Check_Glucose_High() As Boolean
         Dim Glucose As Double
         If My.Settings.SBGUnit = 1 Then
             If Double.TryParse(Me.TB_TargetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Glucose) = False Then
@@ -548,16 +548,16 @@ Public Class UserProfile
 
     Private Function Check_SysBlood_Low() As Boolean
         '血壓收縮壓
-        Dim gibi As Double
+        Dim Pressure As Double
         ' Same rule as glucose: BP unit 1 requires whole numbers, and other units accept invariant
         ' decimals.
         If My.Settings.SBPUnit = 1 Then
-            If Double.TryParse(Me.TB_Sys_TragetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
+            If Double.TryParse(Me.TB_Sys_TragetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         Else
-            If Double.TryParse(Me.TB_Sys_TragetL.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
+            If Double.TryParse(Me.TB_Sys_TragetL.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Numeric"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
@@ -570,16 +570,16 @@ Public Class UserProfile
         Return True
     End Function
 
-    Private Function Check_SysBlood_Height() As Boolean
+    Private Function Check_SysBlood_High() As Boolean
         '血壓收縮壓
-        Dim gibi As Double
+        Dim Pressure As Double
         If My.Settings.SBPUnit = 1 Then
-            If Double.TryParse(Me.TB_Sys_TragetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
+            If Double.TryParse(Me.TB_Sys_TragetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         Else
-            If Double.TryParse(Me.TB_Sys_TragetU.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
+            If Double.TryParse(Me.TB_Sys_TragetU.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Numeric"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
@@ -594,14 +594,14 @@ Public Class UserProfile
 
     Private Function Check_DiaBlood_Low() As Boolean
         '血壓舒張壓
-        Dim gibi As Double
+        Dim Pressure As Double
         If My.Settings.SBPUnit = 1 Then
-            If Double.TryParse(Me.TB_Dia_TragetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
+            If Double.TryParse(Me.TB_Dia_TragetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         Else
-            If Double.TryParse(Me.TB_Dia_TragetL.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
+            If Double.TryParse(Me.TB_Dia_TragetL.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Numeric"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
@@ -614,16 +614,16 @@ Public Class UserProfile
         Return True
     End Function
 
-    Private Function Check_DiaBlood_Height() As Boolean
+    Private Function Check_DiaBlood_High() As Boolean
         '血壓舒張壓
-        Dim gibi As Double
+        Dim Pressure As Double
         If My.Settings.SBPUnit = 1 Then
-            If Double.TryParse(Me.TB_Dia_TragetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
+            If Double.TryParse(Me.TB_Dia_TragetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         Else
-            If Double.TryParse(Me.TB_Dia_TragetU.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, gibi) = False Then
+            If Double.TryParse(Me.TB_Dia_TragetU.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Numeric"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
@@ -737,7 +737,7 @@ Public Class UserProfile
     ''' </summary>
     Private Sub TB_TargetU_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_TargetU.Validated
         Dim wrongValue As Boolean = False
-        If Me.Check_Glucose_Height Then
+        If Me.Check_Glucose_High Then
             If Convert.ToSingle(Me.TB_TargetL.Text) > Convert.ToSingle(Me.TB_TargetU.Text) Then
                 MsgBox(MainForm.rm.GetString("MSG_Upper_Lower"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 wrongValue = True
@@ -760,7 +760,7 @@ Public Class UserProfile
 
     Private Sub TB_Sys_TragetU_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Sys_TragetU.Validated
         Dim wrongvalue As Boolean = False
-        If Me.Check_SysBlood_Height Then
+        If Me.Check_SysBlood_High Then
             If Convert.ToSingle(Me.TB_Sys_TragetL.Text) > Convert.ToSingle(Me.TB_Sys_TragetU.Text) Then
                 MsgBox(MainForm.rm.GetString("MSG_Upper_Lower"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 wrongvalue = True
@@ -782,7 +782,7 @@ Public Class UserProfile
 
     Private Sub TB_Dia_TragetU_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Dia_TragetU.Validated
         Dim wrongvalue As Boolean = False
-        If Me.Check_DiaBlood_Height Then
+        If Me.Check_DiaBlood_High Then
             If Convert.ToSingle(Me.TB_Dia_TragetL.Text) > Convert.ToSingle(Me.TB_Dia_TragetU.Text) Then
                 MsgBox(MainForm.rm.GetString("MSG_Upper_Lower"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 wrongvalue = True
