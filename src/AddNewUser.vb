@@ -67,10 +67,10 @@ Public Class AddNewUser
         UserProfile1.TB_Weight.Text = "0"
         UserProfile1.TB_TargetL.Text = Convert.ToString(chFormValue_BG(80))
         UserProfile1.TB_TargetU.Text = Convert.ToString(chFormValue_BG(140))
-        UserProfile1.TB_Sys_TragetL.Text = Convert.ToString(chFormValue_BP(90))
-        UserProfile1.TB_Sys_TragetU.Text = Convert.ToString(chFormValue_BP(120))
-        UserProfile1.TB_Dia_TragetL.Text = Convert.ToString(chFormValue_BP(60))
-        UserProfile1.TB_Dia_TragetU.Text = Convert.ToString(chFormValue_BP(90))
+        UserProfile1.TB_Sys_TargetL.Text = Convert.ToString(chFormValue_BP(90))
+        UserProfile1.TB_Sys_TargetU.Text = Convert.ToString(chFormValue_BP(120))
+        UserProfile1.TB_Dia_TargetL.Text = Convert.ToString(chFormValue_BP(60))
+        UserProfile1.TB_Dia_TargetU.Text = Convert.ToString(chFormValue_BP(90))
         Me.SoftwareSet1.Visible = False
         Me.Controls.Add(UserProfile1)
         Me.BT_Next.Visible = False

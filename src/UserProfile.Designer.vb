@@ -33,14 +33,14 @@ Partial Class UserProfile
         Me.Label23 = New System.Windows.Forms.Label
         Me.Label22 = New System.Windows.Forms.Label
         Me.Label21 = New System.Windows.Forms.Label
-        Me.TB_Dia_TragetU = New System.Windows.Forms.TextBox
+        Me.TB_Dia_TargetU = New System.Windows.Forms.TextBox
         Me.Label19 = New System.Windows.Forms.Label
-        Me.TB_Sys_TragetL = New System.Windows.Forms.TextBox
-        Me.TB_Dia_TragetL = New System.Windows.Forms.TextBox
+        Me.TB_Sys_TargetL = New System.Windows.Forms.TextBox
+        Me.TB_Dia_TargetL = New System.Windows.Forms.TextBox
         Me.TB_TargetL = New System.Windows.Forms.TextBox
         Me.Label18 = New System.Windows.Forms.Label
         Me.TB_Weight = New System.Windows.Forms.TextBox
-        Me.TB_Sys_TragetU = New System.Windows.Forms.TextBox
+        Me.TB_Sys_TargetU = New System.Windows.Forms.TextBox
         Me.Label17 = New System.Windows.Forms.Label
         Me.TB_TargetU = New System.Windows.Forms.TextBox
         Me.TB_Height1 = New System.Windows.Forms.TextBox
@@ -167,14 +167,14 @@ Partial Class UserProfile
         Me.TabPage1.Controls.Add(Me.Label23)
         Me.TabPage1.Controls.Add(Me.Label22)
         Me.TabPage1.Controls.Add(Me.Label21)
-        Me.TabPage1.Controls.Add(Me.TB_Dia_TragetU)
+        Me.TabPage1.Controls.Add(Me.TB_Dia_TargetU)
         Me.TabPage1.Controls.Add(Me.Label19)
-        Me.TabPage1.Controls.Add(Me.TB_Sys_TragetL)
-        Me.TabPage1.Controls.Add(Me.TB_Dia_TragetL)
+        Me.TabPage1.Controls.Add(Me.TB_Sys_TargetL)
+        Me.TabPage1.Controls.Add(Me.TB_Dia_TargetL)
         Me.TabPage1.Controls.Add(Me.TB_TargetL)
         Me.TabPage1.Controls.Add(Me.Label18)
         Me.TabPage1.Controls.Add(Me.TB_Weight)
-        Me.TabPage1.Controls.Add(Me.TB_Sys_TragetU)
+        Me.TabPage1.Controls.Add(Me.TB_Sys_TargetU)
         Me.TabPage1.Controls.Add(Me.Label17)
         Me.TabPage1.Controls.Add(Me.TB_Height)
         Me.TabPage1.Controls.Add(Me.TB_TargetU)
@@ -264,14 +264,14 @@ Partial Class UserProfile
         Me.Label21.TabIndex = 21
         Me.Label21.Text = "Label21"
         '
-        'TB_Dia_TragetU
+        'TB_Dia_TargetU
         '
-        Me.TB_Dia_TragetU.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TB_Dia_TragetU.Location = New System.Drawing.Point(437, 261)
-        Me.TB_Dia_TragetU.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.TB_Dia_TragetU.Name = "TB_Dia_TragetU"
-        Me.TB_Dia_TragetU.Size = New System.Drawing.Size(75, 22)
-        Me.TB_Dia_TragetU.TabIndex = 12
+        Me.TB_Dia_TargetU.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TB_Dia_TargetU.Location = New System.Drawing.Point(437, 261)
+        Me.TB_Dia_TargetU.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.TB_Dia_TargetU.Name = "TB_Dia_TargetU"
+        Me.TB_Dia_TargetU.Size = New System.Drawing.Size(75, 22)
+        Me.TB_Dia_TargetU.TabIndex = 12
         '
         'Label19
         '
@@ -284,23 +284,23 @@ Partial Class UserProfile
         Me.Label19.TabIndex = 13
         Me.Label19.Text = "-"
         '
-        'TB_Sys_TragetL
+        'TB_Sys_TargetL
         '
-        Me.TB_Sys_TragetL.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TB_Sys_TragetL.Location = New System.Drawing.Point(312, 228)
-        Me.TB_Sys_TragetL.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.TB_Sys_TragetL.Name = "TB_Sys_TragetL"
-        Me.TB_Sys_TragetL.Size = New System.Drawing.Size(75, 22)
-        Me.TB_Sys_TragetL.TabIndex = 9
+        Me.TB_Sys_TargetL.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TB_Sys_TargetL.Location = New System.Drawing.Point(312, 228)
+        Me.TB_Sys_TargetL.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.TB_Sys_TargetL.Name = "TB_Sys_TargetL"
+        Me.TB_Sys_TargetL.Size = New System.Drawing.Size(75, 22)
+        Me.TB_Sys_TargetL.TabIndex = 9
         '
-        'TB_Dia_TragetL
+        'TB_Dia_TargetL
         '
-        Me.TB_Dia_TragetL.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TB_Dia_TragetL.Location = New System.Drawing.Point(312, 261)
-        Me.TB_Dia_TragetL.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.TB_Dia_TragetL.Name = "TB_Dia_TragetL"
-        Me.TB_Dia_TragetL.Size = New System.Drawing.Size(75, 22)
-        Me.TB_Dia_TragetL.TabIndex = 11
+        Me.TB_Dia_TargetL.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TB_Dia_TargetL.Location = New System.Drawing.Point(312, 261)
+        Me.TB_Dia_TargetL.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.TB_Dia_TargetL.Name = "TB_Dia_TargetL"
+        Me.TB_Dia_TargetL.Size = New System.Drawing.Size(75, 22)
+        Me.TB_Dia_TargetL.TabIndex = 11
         '
         'TB_TargetL
         '
@@ -332,14 +332,14 @@ Partial Class UserProfile
         Me.TB_Weight.Size = New System.Drawing.Size(75, 22)
         Me.TB_Weight.TabIndex = 6
         '
-        'TB_Sys_TragetU
+        'TB_Sys_TargetU
         '
-        Me.TB_Sys_TragetU.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TB_Sys_TragetU.Location = New System.Drawing.Point(437, 228)
-        Me.TB_Sys_TragetU.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
-        Me.TB_Sys_TragetU.Name = "TB_Sys_TragetU"
-        Me.TB_Sys_TragetU.Size = New System.Drawing.Size(75, 22)
-        Me.TB_Sys_TragetU.TabIndex = 10
+        Me.TB_Sys_TargetU.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TB_Sys_TargetU.Location = New System.Drawing.Point(437, 228)
+        Me.TB_Sys_TargetU.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.TB_Sys_TargetU.Name = "TB_Sys_TargetU"
+        Me.TB_Sys_TargetU.Size = New System.Drawing.Size(75, 22)
+        Me.TB_Sys_TargetU.TabIndex = 10
         '
         'Label17
         '
@@ -913,12 +913,12 @@ Partial Class UserProfile
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents PB_Save As System.Windows.Forms.PictureBox
     Friend WithEvents Label17 As System.Windows.Forms.Label
-    Friend WithEvents TB_Sys_TragetL As System.Windows.Forms.TextBox
-    Friend WithEvents TB_Sys_TragetU As System.Windows.Forms.TextBox
+    Friend WithEvents TB_Sys_TargetL As System.Windows.Forms.TextBox
+    Friend WithEvents TB_Sys_TargetU As System.Windows.Forms.TextBox
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents Label19 As System.Windows.Forms.Label
-    Friend WithEvents TB_Dia_TragetU As System.Windows.Forms.TextBox
-    Friend WithEvents TB_Dia_TragetL As System.Windows.Forms.TextBox
+    Friend WithEvents TB_Dia_TargetU As System.Windows.Forms.TextBox
+    Friend WithEvents TB_Dia_TargetL As System.Windows.Forms.TextBox
     Friend WithEvents Label20 As System.Windows.Forms.Label
     Friend WithEvents TB_Height1 As System.Windows.Forms.TextBox
     Friend WithEvents Label24 As System.Windows.Forms.Label

@@ -112,15 +112,15 @@ Public Class UserProfile
                 ' Unit 1 reads BP targets through Convert.ToInt32, which rounds half to even, so
                 ' 120.5 loads as 120. The other unit keeps the fraction.
                 If My.Settings.SBPUnit = 1 Then
-                    Me.TB_Sys_TragetL.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Sys_TargetL"))).ToString
-                    Me.TB_Sys_TragetU.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Sys_TargetU"))).ToString
-                    Me.TB_Dia_TragetL.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Dia_TargetL"))).ToString
-                    Me.TB_Dia_TragetU.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Dia_TargetU"))).ToString
+                    Me.TB_Sys_TargetL.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Sys_TargetL"))).ToString
+                    Me.TB_Sys_TargetU.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Sys_TargetU"))).ToString
+                    Me.TB_Dia_TargetL.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Dia_TargetL"))).ToString
+                    Me.TB_Dia_TargetU.Text = chFormValue_BP(Convert.ToInt32(dt.Rows(0)("UP_Dia_TargetU"))).ToString
                 Else
-                    Me.TB_Sys_TragetL.Text = chFormValue_BP(Convert.ToSingle(dt.Rows(0)("UP_Sys_TargetL"))).ToString
-                    Me.TB_Sys_TragetU.Text = chFormValue_BP(Convert.ToSingle(dt.Rows(0)("UP_Sys_TargetU"))).ToString
-                    Me.TB_Dia_TragetL.Text = chFormValue_BP(Convert.ToSingle(dt.Rows(0)("UP_Dia_TargetL"))).ToString
-                    Me.TB_Dia_TragetU.Text = chFormValue_BP(Convert.ToSingle(dt.Rows(0)("UP_Dia_TargetU"))).ToString
+                    Me.TB_Sys_TargetL.Text = chFormValue_BP(Convert.ToSingle(dt.Rows(0)("UP_Sys_TargetL"))).ToString
+                    Me.TB_Sys_TargetU.Text = chFormValue_BP(Convert.ToSingle(dt.Rows(0)("UP_Sys_TargetU"))).ToString
+                    Me.TB_Dia_TargetL.Text = chFormValue_BP(Convert.ToSingle(dt.Rows(0)("UP_Dia_TargetL"))).ToString
+                    Me.TB_Dia_TargetU.Text = chFormValue_BP(Convert.ToSingle(dt.Rows(0)("UP_Dia_TargetU"))).ToString
                 End If
 
                 ' Only the first start (00:00) and the last end (23:59) are fixed, so the eight
@@ -188,10 +188,10 @@ Public Class UserProfile
             Me.Label26.Visible = False
             Me.Label18.Visible = False
             Me.Label19.Visible = False
-            Me.TB_Sys_TragetL.Visible = False
-            Me.TB_Sys_TragetU.Visible = False
-            Me.TB_Dia_TragetL.Visible = False
-            Me.TB_Dia_TragetU.Visible = False
+            Me.TB_Sys_TargetL.Visible = False
+            Me.TB_Sys_TargetU.Visible = False
+            Me.TB_Dia_TargetL.Visible = False
+            Me.TB_Dia_TargetU.Visible = False
         ElseIf ShowType = "BP" Then
             Me.Label7.Visible = False
             Me.Label24.Visible = False
@@ -206,10 +206,10 @@ Public Class UserProfile
             Me.Label26.Location = New Point(519, 231)
             Me.Label18.Location = New Point(404, 201)
             Me.Label19.Location = New Point(404, 231)
-            Me.TB_Sys_TragetL.Location = New Point(312, 198)
-            Me.TB_Sys_TragetU.Location = New Point(437, 198)
-            Me.TB_Dia_TragetL.Location = New Point(312, 228)
-            Me.TB_Dia_TragetU.Location = New Point(437, 228)
+            Me.TB_Sys_TargetL.Location = New Point(312, 198)
+            Me.TB_Sys_TargetU.Location = New Point(437, 198)
+            Me.TB_Dia_TargetL.Location = New Point(312, 228)
+            Me.TB_Dia_TargetU.Location = New Point(437, 228)
         End If
 
     End Sub
@@ -291,10 +291,10 @@ Public Class UserProfile
         cmd.Parameters.AddWithValue("UP_Time5", FormatTime(Me.DTP_Time5.Value))
         cmd.Parameters.AddWithValue("UP_Time6", FormatTime(Me.DTP_Time6.Value))
         cmd.Parameters.AddWithValue("UP_Time7", FormatTime(Me.DTP_Time7.Value))
-        cmd.Parameters.AddWithValue("UP_Sys_TargetU", chDBValue_BP(Convert.ToSingle(Me.TB_Sys_TragetU.Text)))
-        cmd.Parameters.AddWithValue("UP_Sys_TargetL", chDBValue_BP(Convert.ToSingle(Me.TB_Sys_TragetL.Text)))
-        cmd.Parameters.AddWithValue("UP_Dia_TargetU", chDBValue_BP(Convert.ToSingle(Me.TB_Dia_TragetU.Text)))
-        cmd.Parameters.AddWithValue("UP_Dia_TargetL", chDBValue_BP(Convert.ToSingle(Me.TB_Dia_TragetL.Text)))
+        cmd.Parameters.AddWithValue("UP_Sys_TargetU", chDBValue_BP(Convert.ToSingle(Me.TB_Sys_TargetU.Text)))
+        cmd.Parameters.AddWithValue("UP_Sys_TargetL", chDBValue_BP(Convert.ToSingle(Me.TB_Sys_TargetL.Text)))
+        cmd.Parameters.AddWithValue("UP_Dia_TargetU", chDBValue_BP(Convert.ToSingle(Me.TB_Dia_TargetU.Text)))
+        cmd.Parameters.AddWithValue("UP_Dia_TargetL", chDBValue_BP(Convert.ToSingle(Me.TB_Dia_TargetL.Text)))
 
         If Me.WType = UserProfileType.Edit Then
             cmd.Parameters.AddWithValue("UP_AutoID", Me.AutoID)
@@ -372,7 +372,7 @@ Public Class UserProfile
         If Not Check_SysBlood_High() Then
             Exit Sub
         End If
-        tr = Compare2Num(Me.TB_Sys_TragetL.Text, Me.TB_Sys_TragetU.Text)
+        tr = Compare2Num(Me.TB_Sys_TargetL.Text, Me.TB_Sys_TargetU.Text)
         If tr <> "" Then
             MsgBox(tr, MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
             Exit Sub
@@ -385,7 +385,7 @@ Public Class UserProfile
         If Not Check_DiaBlood_High() Then
             Exit Sub
         End If
-        tr = Compare2Num(Me.TB_Dia_TragetL.Text, Me.TB_Dia_TragetU.Text)
+        tr = Compare2Num(Me.TB_Dia_TargetL.Text, Me.TB_Dia_TargetU.Text)
         If tr <> "" Then
             MsgBox(tr, MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
             Exit Sub
@@ -552,18 +552,18 @@ Public Class UserProfile
         ' Same rule as glucose: BP unit 1 requires whole numbers, and other units accept invariant
         ' decimals.
         If My.Settings.SBPUnit = 1 Then
-            If Double.TryParse(Me.TB_Sys_TragetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
+            If Double.TryParse(Me.TB_Sys_TargetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         Else
-            If Double.TryParse(Me.TB_Sys_TragetL.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
+            If Double.TryParse(Me.TB_Sys_TargetL.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Numeric"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         End If
 
-        If CheckTypeAndRange2(Me.TB_Sys_TragetL.Text, 0, 999) = False Then
+        If CheckTypeAndRange2(Me.TB_Sys_TargetL.Text, 0, 999) = False Then
             MsgBox(MainForm.rm.GetString("MSG_Value_0To999"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
             Return False
         End If
@@ -574,18 +574,18 @@ Public Class UserProfile
         '血壓收縮壓
         Dim Pressure As Double
         If My.Settings.SBPUnit = 1 Then
-            If Double.TryParse(Me.TB_Sys_TragetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
+            If Double.TryParse(Me.TB_Sys_TargetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         Else
-            If Double.TryParse(Me.TB_Sys_TragetU.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
+            If Double.TryParse(Me.TB_Sys_TargetU.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Numeric"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         End If
 
-        If CheckTypeAndRange2(Me.TB_Sys_TragetU.Text, 0, 999) = False Then
+        If CheckTypeAndRange2(Me.TB_Sys_TargetU.Text, 0, 999) = False Then
             MsgBox(MainForm.rm.GetString("MSG_Value_0To999"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
             Return False
         End If
@@ -596,18 +596,18 @@ Public Class UserProfile
         '血壓舒張壓
         Dim Pressure As Double
         If My.Settings.SBPUnit = 1 Then
-            If Double.TryParse(Me.TB_Dia_TragetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
+            If Double.TryParse(Me.TB_Dia_TargetL.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         Else
-            If Double.TryParse(Me.TB_Dia_TragetL.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
+            If Double.TryParse(Me.TB_Dia_TargetL.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Numeric"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         End If
 
-        If CheckTypeAndRange2(Me.TB_Dia_TragetL.Text, 0, 999) = False Then
+        If CheckTypeAndRange2(Me.TB_Dia_TargetL.Text, 0, 999) = False Then
             MsgBox(MainForm.rm.GetString("MSG_Value_0To999"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
             Return False
         End If
@@ -618,18 +618,18 @@ Public Class UserProfile
         '血壓舒張壓
         Dim Pressure As Double
         If My.Settings.SBPUnit = 1 Then
-            If Double.TryParse(Me.TB_Dia_TragetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
+            If Double.TryParse(Me.TB_Dia_TargetU.Text, Globalization.NumberStyles.Integer, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Integer"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         Else
-            If Double.TryParse(Me.TB_Dia_TragetU.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
+            If Double.TryParse(Me.TB_Dia_TargetU.Text, Globalization.NumberStyles.Any, Globalization.NumberFormatInfo.InvariantInfo, Pressure) = False Then
                 MsgBox(MainForm.rm.GetString("MSG_Numeric"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 Return False
             End If
         End If
 
-        If CheckTypeAndRange2(Me.TB_Dia_TragetU.Text, 0, 999) = False Then
+        If CheckTypeAndRange2(Me.TB_Dia_TargetU.Text, 0, 999) = False Then
             MsgBox(MainForm.rm.GetString("MSG_Value_0To999"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
             Return False
         End If
@@ -683,10 +683,10 @@ Public Class UserProfile
         End If
     End Sub
 
-    Private Sub TB_Sys_TragetL_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Sys_TragetL.Validated
+    Private Sub TB_Sys_TargetL_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Sys_TargetL.Validated
         Dim wrongValue As Boolean = False
         If Me.Check_SysBlood_Low Then
-            If Convert.ToSingle(Me.TB_Sys_TragetL.Text) > Convert.ToSingle(Me.TB_Sys_TragetU.Text) Then
+            If Convert.ToSingle(Me.TB_Sys_TargetL.Text) > Convert.ToSingle(Me.TB_Sys_TargetU.Text) Then
                 MsgBox(MainForm.rm.GetString("MSG_Upper_Lower"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 wrongValue = True
             End If
@@ -698,20 +698,20 @@ Public Class UserProfile
         ' other than 1 pass these through chFormValue_BP.
         If wrongValue Then
             If My.Settings.SBPUnit = 1 Then
-                Me.TB_Sys_TragetL.Text = "90"
+                Me.TB_Sys_TargetL.Text = "90"
             Else
-                Me.TB_Sys_TragetL.Text = Convert.ToString(chFormValue_BP(90))
+                Me.TB_Sys_TargetL.Text = Convert.ToString(chFormValue_BP(90))
             End If
 
-            Me.TB_Sys_TragetL.Focus()
+            Me.TB_Sys_TargetL.Focus()
             Exit Sub
         End If
     End Sub
 
-    Private Sub TB_Dia_TragetL_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Dia_TragetL.Validated
+    Private Sub TB_Dia_TargetL_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Dia_TargetL.Validated
         Dim wrongvalue As Boolean = False
         If Me.Check_DiaBlood_Low Then
-            If Convert.ToSingle(Me.TB_Dia_TragetL.Text) > Convert.ToSingle(Me.TB_Dia_TragetU.Text) Then
+            If Convert.ToSingle(Me.TB_Dia_TargetL.Text) > Convert.ToSingle(Me.TB_Dia_TargetU.Text) Then
                 MsgBox(MainForm.rm.GetString("MSG_Upper_Lower"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 wrongvalue = True
             End If
@@ -721,12 +721,12 @@ Public Class UserProfile
 
         If wrongvalue Then
             If My.Settings.SBPUnit = 1 Then
-                Me.TB_Dia_TragetL.Text = "60"
+                Me.TB_Dia_TargetL.Text = "60"
             Else
-                Me.TB_Dia_TragetL.Text = Convert.ToString(chFormValue_BP(60))
+                Me.TB_Dia_TargetL.Text = Convert.ToString(chFormValue_BP(60))
             End If
 
-            Me.TB_Dia_TragetL.Focus()
+            Me.TB_Dia_TargetL.Focus()
             Exit Sub
         End If
     End Sub
@@ -758,10 +758,10 @@ Public Class UserProfile
         End If
     End Sub
 
-    Private Sub TB_Sys_TragetU_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Sys_TragetU.Validated
+    Private Sub TB_Sys_TargetU_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Sys_TargetU.Validated
         Dim wrongvalue As Boolean = False
         If Me.Check_SysBlood_High Then
-            If Convert.ToSingle(Me.TB_Sys_TragetL.Text) > Convert.ToSingle(Me.TB_Sys_TragetU.Text) Then
+            If Convert.ToSingle(Me.TB_Sys_TargetL.Text) > Convert.ToSingle(Me.TB_Sys_TargetU.Text) Then
                 MsgBox(MainForm.rm.GetString("MSG_Upper_Lower"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 wrongvalue = True
             End If
@@ -770,20 +770,20 @@ Public Class UserProfile
         End If
         If wrongvalue Then
             If My.Settings.SBPUnit = 1 Then
-                Me.TB_Sys_TragetU.Text = "120"
+                Me.TB_Sys_TargetU.Text = "120"
             Else
-                Me.TB_Sys_TragetU.Text = Convert.ToString(chFormValue_BP(120))
+                Me.TB_Sys_TargetU.Text = Convert.ToString(chFormValue_BP(120))
             End If
 
-            Me.TB_Sys_TragetU.Focus()
+            Me.TB_Sys_TargetU.Focus()
             Exit Sub
         End If
     End Sub
 
-    Private Sub TB_Dia_TragetU_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Dia_TragetU.Validated
+    Private Sub TB_Dia_TargetU_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TB_Dia_TargetU.Validated
         Dim wrongvalue As Boolean = False
         If Me.Check_DiaBlood_High Then
-            If Convert.ToSingle(Me.TB_Dia_TragetL.Text) > Convert.ToSingle(Me.TB_Dia_TragetU.Text) Then
+            If Convert.ToSingle(Me.TB_Dia_TargetL.Text) > Convert.ToSingle(Me.TB_Dia_TargetU.Text) Then
                 MsgBox(MainForm.rm.GetString("MSG_Upper_Lower"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 wrongvalue = True
             End If
@@ -792,12 +792,12 @@ Public Class UserProfile
         End If
         If wrongvalue Then
             If My.Settings.SBPUnit = 1 Then
-                Me.TB_Dia_TragetU.Text = "90"
+                Me.TB_Dia_TargetU.Text = "90"
             Else
-                Me.TB_Dia_TragetU.Text = Convert.ToString(chFormValue_BP(90))
+                Me.TB_Dia_TargetU.Text = Convert.ToString(chFormValue_BP(90))
             End If
 
-            Me.TB_Dia_TragetU.Focus()
+            Me.TB_Dia_TargetU.Focus()
             Exit Sub
         End If
     End Sub
