@@ -1,6 +1,6 @@
 Public Class BGDataList
     Dim UserID As String
-    Dim BGDataTable As GetData
+    Dim BGData As GetData
     Dim Lang As String
 
     Public Sub New(ByVal user As String)
@@ -12,7 +12,7 @@ Public Class BGDataList
         ' 在 InitializeComponent() 呼叫之後加入任何初始設定。
         UserID = user
         ' UserID is set first because GetData is built with it.
-        BGDataTable = New GetData(UserID)
+        BGData = New GetData(UserID)
 
     End Sub
 
@@ -36,18 +36,18 @@ Public Class BGDataList
         Me.Cursor = Cursors.WaitCursor
 
         Dim sl As Integer
-        Dim ad As Boolean
+        Dim ifAll As Boolean
 
         ' This separate GetData is built without a user and is used only for the meter name
         ' lookup.
-        Dim DataTable As New GetData
+        Dim MeterData As New GetData
 
         ' The all-data flag is set only when RadioButton1 is checked and ComboBox1 holds 5; any
         ' other choice queries the date range as given.
         If BgDataCondition1.RadioButton1.Checked = True AndAlso CType(BgDataCondition1.ComboBox1.SelectedValue, Integer) = 5 Then
-            ad = True
+            ifAll = True
         Else
-            ad = False
+            ifAll = False
         End If
 
         Dim ifnoky As Boolean
@@ -59,7 +59,7 @@ Public Class BGDataList
         Dim EDate As Date = BgDataCondition1.DTP_BGTo.Value.Date
         sl = CType(BgDataCondition1.SlotComboBox1.ComboBox1.SelectedValue, Integer)
 
-        BGDataGridView1.DataSource = BGDataTable.getBGData(BDate, EDate, CShort(sl), Lang, ad)
+        BGDataGridView1.DataSource = BGData.getBGData(BDate, EDate, CShort(sl), Lang, ifAll)
 
         ' These columns are hidden rather than removed because the delete button reads MR_AutoID
         ' from the selected row.
@@ -81,7 +81,7 @@ Public Class BGDataList
         BGDataGridView1.Columns.Item("LI_Context").HeaderText = MainForm.Default.rm.GetString("BGDataList_DataGridView_Slot")
         BGDataGridView1.Columns.Item("MR_Note").HeaderText = MainForm.Default.rm.GetString("Note")
 
-        usmn = DataTable.getUSSMeterName(UserID)
+        usmn = MeterData.getUSSMeterName(UserID)
         ' Only the first four characters of the meter name decide the flag passed to
         ' BGValueTransfer.
         If usmn.Substring(0, 4) = "TD42" Then
@@ -185,10 +185,10 @@ Public Class BGDataList
     End Sub
 
     Private Sub PB_Del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_Del.Click
-        Dim SelectedID As Integer
+        Dim res As Integer
         ' A return value above zero counts as a successful delete.
-        SelectedID = BGDataTable.delBGData(CInt(BGDataGridView1.SelectedRows(0).Cells("MR_AutoID").Value))
-        If SelectedID > 0 Then
+        res = BGData.delBGData(CInt(BGDataGridView1.SelectedRows(0).Cells("MR_AutoID").Value))
+        If res > 0 Then
             MsgBox("OK!", MsgBoxStyle.OkOnly, MainForm.Default.rm.GetString("FormTitle"))
         Else
             MsgBox("Something Error!", MsgBoxStyle.OkOnly, MainForm.Default.rm.GetString("FormTitle"))

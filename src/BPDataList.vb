@@ -1,7 +1,7 @@
 Public Class BPDataList
     Dim UserID As String
     Dim Lang As String = "en"
-    Dim BPDataTable As GetData
+    Dim BPData As GetData
 
     Public Sub New(ByVal user As String)
         ' 此為設計工具所需的呼叫。
@@ -9,7 +9,7 @@ Public Class BPDataList
 
         ' 在 InitializeComponent() 呼叫之後加入任何初始設定。
         UserID = user
-        BPDataTable = New GetData(UserID)
+        BPData = New GetData(UserID)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -29,12 +29,12 @@ Public Class BPDataList
     Private Sub Apply_Data()
 
         Cursor = Cursors.WaitCursor
-        Dim DateOption1 As Boolean
-        ' With nothing chosen in ComboBox1, the value converts to 0, so DateOption1 stays False.
+        Dim ifAllDate As Boolean
+        ' With nothing chosen in ComboBox1, the value converts to 0, so ifAllDate stays False.
         If (BpDataCondition1.RadioButton1.Checked = True) AndAlso (Convert.ToInt32(BpDataCondition1.ComboBox1.SelectedValue) = 5) Then
-            DateOption1 = True
+            ifAllDate = True
         Else
-            DateOption1 = False
+            ifAllDate = False
         End If
 
 
@@ -42,19 +42,19 @@ Public Class BPDataList
         Dim Date1 As Date = BpDataCondition1.DTP_BGFrom.Value.Date
         Dim Date2 As Date = BpDataCondition1.DTP_BGTo.Value.Date
 
-        Dim DateOption2 As Boolean
+        Dim ifAllTime As Boolean
         ' Convert.ToInt32 returns 0 for a null SelectedValue, so with RadioButton3 checked and
-        ' nothing chosen in ComboBox2, DateOption2 is True.
+        ' nothing chosen in ComboBox2, ifAllTime is True.
         If (BpDataCondition1.RadioButton3.Checked = True) AndAlso (Convert.ToInt32(BpDataCondition1.ComboBox2.SelectedValue) = 0) Then
-            DateOption2 = True
+            ifAllTime = True
         Else
-            DateOption2 = False
+            ifAllTime = False
         End If
 
         Dim Time1 As Date = BpDataCondition1.DateTimePicker1.Value
         Dim Time2 As Date = BpDataCondition1.DateTimePicker2.Value
 
-        BPDataGridView1.DataSource = BPDataTable.getBPData(Date1, Date2, Time1, Time2, DateOption1, DateOption2)
+        BPDataGridView1.DataSource = BPData.getBPData(Date1, Date2, Time1, Time2, ifAllDate, ifAllTime)
 
         ' These columns exist only after DataSource is set. If a name is missing from the result,
         ' the indexer returns Nothing and the property access throws.
@@ -91,34 +91,34 @@ Public Class BPDataList
 
     Private Sub BPDataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles BPDataGridView1.CellDoubleClick
         If e.RowIndex >= 0 Then
-            Dim test As New BPResultEditForm(BPDataGridView1.Rows(e.RowIndex))
-            test.ShowDialog()
-            test.Dispose()
+            Dim BPEdit As New BPResultEditForm(BPDataGridView1.Rows(e.RowIndex))
+            BPEdit.ShowDialog()
+            BPEdit.Dispose()
         End If
         ' This also runs for a header double-click (RowIndex -1), so the grid always reloads.
         Apply_Data()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim test As New BPResultEditForm(UserID)
-        test.ShowDialog()
-        test.Dispose()
+        Dim BPEdit As New BPResultEditForm(UserID)
+        BPEdit.ShowDialog()
+        BPEdit.Dispose()
         Apply_Data()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If BPDataGridView1.SelectedRows.Count > 0 Then
-            Dim test As New BPResultEditForm(BPDataGridView1.SelectedRows(0))
-            test.ShowDialog()
-            test.Dispose()
+            Dim BPEdit As New BPResultEditForm(BPDataGridView1.SelectedRows(0))
+            BPEdit.ShowDialog()
+            BPEdit.Dispose()
         End If
         Apply_Data()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim Re As Integer = BPDataTable.delBGData(Convert.ToInt32(BPDataGridView1.SelectedRows(0).Cells("MR_AutoID").Value))
+        Dim res As Integer = BPData.delBGData(Convert.ToInt32(BPDataGridView1.SelectedRows(0).Cells("MR_AutoID").Value))
         ' A positive count means at least one row was deleted.
-        If Re > 0 Then
+        If res > 0 Then
             MsgBox("OK!", MsgBoxStyle.OkOnly, MainForm.Default.rm.GetString("FormTitle"))
         Else
             MsgBox("Something Error!", MsgBoxStyle.OkOnly, MainForm.Default.rm.GetString("FormTitle"))
