@@ -221,13 +221,13 @@ Public Class SoftwareSet
             MsgBox(MainForm.rm.GetString("Msg_ComportNum"), MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
         Else
             Dim gd As New GetData
-            Dim efr As Int16 = 0
+            Dim res As Int16 = 0
             If WType = SoftwareSetType.AddNew Then
-                efr = Convert.ToInt16(gd.AddUserSystemSet(getParameters))
+                res = Convert.ToInt16(gd.AddUserSystemSet(getParameters))
             ElseIf WType = SoftwareSetType.Edit Then
-                efr = Convert.ToInt16(gd.EditUserSystemSet(getParameters))
+                res = Convert.ToInt16(gd.EditUserSystemSet(getParameters))
             End If
-            If efr > 0 Then
+            If res > 0 Then
                 MsgBox("OK!", MsgBoxStyle.OkOnly, MainForm.rm.GetString("FormTitle"))
                 ' Defaults are updated only after the database reports at least one affected row.
                 My.Settings.SLang = Convert.ToInt32(CB_Language.SelectedValue)
