@@ -38,8 +38,7 @@ Public Class BGDataList
         Dim sl As Integer
         Dim ifAll As Boolean
 
-        ' This separate GetData is built without a user and is used only for the meter name
-        ' lookup.
+        ' This separate GetData is built without a user and is used only for the meter ID lookup.
         Dim MeterData As New GetData
 
         ' The all-data flag is set only when RadioButton1 is checked and ComboBox1 holds 5; any
@@ -51,7 +50,7 @@ Public Class BGDataList
         End If
 
         Dim ifnoky As Boolean
-        Dim usmn As String
+        Dim usMeterID As String
         Dim iu As Short
 
         ' Date drops the time of day, so both ends of the range are whole calendar days.
@@ -81,10 +80,9 @@ Public Class BGDataList
         BGDataGridView1.Columns.Item("LI_Context").HeaderText = MainForm.Default.rm.GetString("BGDataList_DataGridView_Slot")
         BGDataGridView1.Columns.Item("MR_Note").HeaderText = MainForm.Default.rm.GetString("Note")
 
-        usmn = MeterData.getUSSMeterName(UserID)
-        ' Only the first four characters of the meter name decide the flag passed to
-        ' BGValueTransfer.
-        If usmn.Substring(0, 4) = "TD42" Then
+        usMeterID = MeterData.getUSSMeterID(UserID)
+        ' Only the first four characters of the meter ID decide the flag passed to BGValueTransfer.
+        If usMeterID.Substring(0, 4) = "TD42" Then
             ifnoky = False
         Else
             ifnoky = True

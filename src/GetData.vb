@@ -333,7 +333,7 @@ Public Class GetData
     End Function
 
     ''' <summary>
-    ''' US_Meter stores this OrderNo, as the join in getUSSMeterName shows.
+    ''' US_Meter stores this OrderNo, as the join in getUSSMeterID shows.
     ''' </summary>
     Public Function getMeterID(ByVal OrderNo As Integer) As String
         '00 'new meter code
@@ -377,25 +377,24 @@ Public Class GetData
     End Function
 
     ''' <summary>
-    ''' Returns the MeterID, not the name, of the meter whose OrderNo is stored in the user's
-    ''' US_Meter. Unlike the getMeterID overloads there is no Visible filter, so hidden meters are
-    ''' found too.
+    ''' Returns the MeterID of the meter whose OrderNo is stored in the user's US_Meter. Unlike
+    ''' the getMeterID overloads there is no Visible filter, so hidden meters are found too.
     ''' </summary>
-    Public Function getUSSMeterName(ByVal UserID As String) As String
+    Public Function getUSSMeterID(ByVal UserID As String) As String
         '00 'new meter code
-        Dim strMeterName As String
+        Dim strMeterID As String
         Try
             Dim DataAcc As New DBAccess_OleDB(DataDb)
             Dim sql As String
             sql = "select MeterID from MeterInfo M, UserSystemSet U where M.OrderNO=U.US_Meter and U.US_UserID='" & SqlStr(UserID) & "'"
 
             Dim dr As OleDbDataReader = DataAcc.ExecuteCmdPar(sql)
-            strMeterName = ""
+            strMeterID = ""
             If dr.Read Then
-                strMeterName = dr.GetString(0)
+                strMeterID = dr.GetString(0)
             End If
             dr.Close()
-            Return strMeterName
+            Return strMeterID
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             Return ""

@@ -141,9 +141,9 @@ Public Class DataTests
         Assert.Equal("", Quiet(Function() gd.getMeterID("Meter XY")))
         Assert.Equal("TD42A", Quiet(Function() gd.getMeterID(1)))
         Assert.Equal("Meter BG100", Quiet(Function() gd.getMeterName(2)))
-        Assert.Equal("BG100", Quiet(Function() gd.getUSSMeterName("u1")))
+        Assert.Equal("BG100", Quiet(Function() gd.getUSSMeterID("u1")))
         Assert.Equal(1, Quiet(Function() gd.EditUSSMeter(Params(1, 5, "u1"))))
-        Assert.Equal("TD42A", Quiet(Function() gd.getUSSMeterName("u1")))
+        Assert.Equal("TD42A", Quiet(Function() gd.getUSSMeterID("u1")))
         Assert.Equal(5, Convert.ToInt32(Quiet(Function() gd.getUserSystemSetTable("u1")).Rows(0)("US_COM")))
 
         Dim at As Date = ReadingTime(Tue.AddHours(7.5))
