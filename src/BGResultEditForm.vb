@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 
 ''' <summary>
 ''' Adds a glucose reading for a user, or edits the reading of a BGDataList row. The value is
-''' typed in the user's unit and stored in mg/dL; an edit keeps it, as EditGBData does.
+''' typed in the user's unit and stored in mg/dL; an edit keeps it, as EditBGData does.
 ''' </summary>
 Public Class BGResultEditForm
     Private UserID As String
@@ -55,10 +55,10 @@ Public Class BGResultEditForm
             If My.Settings.SBGUnit = 2 Then value = BGValue2(value)
             cmd.Parameters.AddWithValue("MR_Value1", value)
             cmd.Parameters.AddWithValue("MR_Note", Me.TB_Note.Text)
-            res = New GetData(UserID).AddGBData(UserID, cmd.Parameters)
+            res = New GetData(UserID).AddBGData(UserID, cmd.Parameters)
         Else
             cmd.Parameters.AddWithValue("MR_Note", Me.TB_Note.Text)
-            res = New GetData().EditGBData(AutoID, cmd.Parameters)
+            res = New GetData().EditBGData(AutoID, cmd.Parameters)
         End If
         If res > 0 Then Me.Close()
     End Sub

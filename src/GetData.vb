@@ -133,7 +133,7 @@ Public Class GetData
     End Function
 
 
-    Function AddGBData(ByVal MR_UserID As String, ByVal Para As OleDbParameterCollection) As Integer
+    Function AddBGData(ByVal MR_UserID As String, ByVal Para As OleDbParameterCollection) As Integer
         Try
             Dim DataAcc As New DBAccess_OleDB(DataDb)
             Dim sql As String = "Insert into MResult " & _
@@ -150,7 +150,7 @@ Public Class GetData
         Try
             Dim DataAcc As New DBAccess_OleDB(DataDb)
             ' Para must list all eight placeholders in this order, MR_UserID through MR_Note.
-            ' MR_Type comes from the caller here, not fixed as in AddGBData.
+            ' MR_Type comes from the caller here, not fixed as in AddBGData.
             Dim sql As String = "Insert into MResult " & _
                                 "        (MR_UserID,MR_Date,MR_Time,MR_Type,MR_Value1,MR_Value2,MR_Value3,MR_Note,MR_UploadDate) values " & _
                                 "(@MR_UserID,@MR_Date,@MR_Time,@MR_Type,@MR_Value1,@MR_Value2,@MR_Value3,@MR_Note,'" & Date.Now & "') "
@@ -185,7 +185,7 @@ Public Class GetData
             Return 0
         End Try
     End Function
-    Function EditGBData(ByVal autoid As Integer, ByVal Para As OleDbParameterCollection) As Integer
+    Function EditBGData(ByVal autoid As Integer, ByVal Para As OleDbParameterCollection) As Integer
         Try
             Dim DataAcc As New DBAccess_OleDB(DataDb)
             ' Para holds only MR_Date, MR_Time, MR_Slot and MR_Note, in that order; the row key is

@@ -136,7 +136,7 @@ Public Module Store
     ''' A glucose reading in mg/dL at the hour of the day given.
     ''' </summary>
     Public Sub AddBG(ByVal uid As String, ByVal day As Date, ByVal hour As Integer, ByVal slot As Integer, ByVal value As Single, Optional ByVal note As String = "")
-        Assert.Equal(1, Quiet(Function() New GetData(uid).AddGBData(uid, Params(day, ReadingTime(day.AddHours(hour)), slot, value, note))))
+        Assert.Equal(1, Quiet(Function() New GetData(uid).AddBGData(uid, Params(day, ReadingTime(day.AddHours(hour)), slot, value, note))))
     End Sub
 
     ''' <summary>
